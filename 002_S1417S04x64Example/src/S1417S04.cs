@@ -573,6 +573,12 @@ namespace S1417S04_x64_Example
             InitializeComponent();
         }
 
+		[STAThread]
+		static void Main()
+		{
+			Application.Run(new S1417S04());
+		}
+
         private void S1417S04_Load(object sender, System.EventArgs e)
 		{
 			byte ReturnValue;
