@@ -198,7 +198,7 @@ Friend Class Form1
 
 		' Konfiguration und Aufloesung der Karte auslesen
 		Position = 0
-		' The driver returns the whole configuration word, and the low five bits of each half hold
+		' The driver returns the whole configuration word, and the low six bits of each half hold
 		' that channel's resolution.
 		ErrorCode = S1417S04_GetConf(CARDNUMBER, Position)
 		If ErrorCode Then
@@ -206,7 +206,7 @@ Friend Class Form1
 		End If
 
 		' Aufloesung von SSI0 festhalten
-		Position = Position And &H1FS
+		Position = Position And &H3FS
 
 		' Definierte Position entsprechend anpassen
 		m_PositionSSI0 = m_PositionSSI0 And (1L << CInt(Position)) - 1
@@ -251,8 +251,8 @@ Friend Class Form1
 
 		' Aufloesung von SSI1 festhalten
 		Position = Position >> 16
-		' After the shift by 16, SSI1 uses the same five-bit mask as SSI0.
-		Position = Position And &H1FS
+		' After the shift by 16, SSI1 uses the same six-bit mask as SSI0.
+		Position = Position And &H3FS
 
 		' Definierte Position entsprechend anpassen
 		m_PositionSSI1 = m_PositionSSI1 And (1L << CInt(Position)) - 1

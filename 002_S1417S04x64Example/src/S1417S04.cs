@@ -837,7 +837,7 @@ namespace S1417S04_x64_Example
 			ReturnValue = S1417S04_X64_DLL.S1417S04_GetConf(CARDNUMBER, out Config);
 			if (ReturnValue != 0)
 				ShowError(ReturnValue);
-			Config &= 0x1F;
+			Config = (Config >> 16) & 0x1F;
 			if (Config != 0)
 				m_PositionSSI1 &= ((1u << (int)Config) - 1u);
 
