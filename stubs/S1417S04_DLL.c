@@ -14,7 +14,7 @@
 #define ERR_WRONGVALUE 10
 #define ERR_NOTCONFIGURED 14
 
-static int open_;
+static int opened;
 static int configured;
 static unsigned int conf;
 static unsigned int ssi0;
@@ -28,7 +28,7 @@ static unsigned char card_count(void)
 
 static unsigned char check(unsigned char card)
 {
-	if (!open_)
+	if (!opened)
 		return ERR_NOTOPEN;
 	if (card >= card_count())
 		return ERR_WRONGVALUE;
@@ -45,25 +45,25 @@ static unsigned char check_configured(unsigned char card)
 
 unsigned char S1417S04_InitDevice(void)
 {
-	if (open_)
+	if (opened)
 		return ERR_ALREADYOPEN;
 	if (card_count() == 0)
 		return ERR_NOCARD;
-	open_ = 1;
+	opened = 1;
 	return ERR_OK;
 }
 
 unsigned char S1417S04_DeInitDevice(void)
 {
-	if (!open_)
+	if (!opened)
 		return ERR_NOTOPEN;
-	open_ = 0;
+	opened = 0;
 	return ERR_OK;
 }
 
 unsigned char S1417S04_GetCardCount(unsigned char *count)
 {
-	if (!open_)
+	if (!opened)
 		return ERR_NOTOPEN;
 	*count = card_count();
 	return ERR_OK;
