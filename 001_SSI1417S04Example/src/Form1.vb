@@ -192,8 +192,12 @@ Friend Class Form1
 		' Definierte Position auslesen
 		m_String = EditPositionSSI0.Text
 		' Val returns 0 for text that does not start with a number, so an empty field sets
-		' position 0.
-		m_PositionSSI0 = Val(m_String)
+		' position 0. A negative number or one above the UInteger range sets position 0 too.
+		Try
+			m_PositionSSI0 = Val(m_String)
+		Catch ex As OverflowException
+			m_PositionSSI0 = 0
+		End Try
 		Value = m_PositionSSI0
 
 		' Konfiguration und Aufloesung der Karte auslesen
@@ -239,7 +243,11 @@ Friend Class Form1
 
 		' Definierte Position auslesen
 		m_String = EditPositionSSI1.Text
-		m_PositionSSI1 = Val(m_String)
+		Try
+			m_PositionSSI1 = Val(m_String)
+		Catch ex As OverflowException
+			m_PositionSSI1 = 0
+		End Try
 		Value = m_PositionSSI1
 
 		' Konfiguration und Aufloesung der Karte auslesen

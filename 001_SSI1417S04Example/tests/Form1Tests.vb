@@ -62,8 +62,17 @@ Public Class Form1Tests
 		Assert.Equal(1808UI, PositionSSI0())
 		Assert.Equal("1808", form.EditPositionSSI0.Text.Trim())
 
+		form.EditPositionSSI0.Text = "-5"
+		form.CommandSetzenSSI0.PerformClick()
+		Assert.Equal(0UI, PositionSSI0())
+
 		S1417S04_SetSSI1Value(0, 55)
 		form.EditPositionSSI1.Text = ""
+		form.CommandSetzenSSI1.PerformClick()
+		Assert.Equal(0UI, PositionSSI1())
+
+		S1417S04_SetSSI1Value(0, 55)
+		form.EditPositionSSI1.Text = "-5"
 		form.CommandSetzenSSI1.PerformClick()
 		Assert.Equal(0UI, PositionSSI1())
 	End Sub
