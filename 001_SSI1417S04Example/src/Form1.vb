@@ -59,28 +59,28 @@ Friend Class Form1
 
 		Select Case ErrorCode
 
-			Case 0
+			Case S1417S04_ERR_OK
 				intResponse = MsgBox("Es ist KEIN Fehler aufgetreten", MsgBoxStyle.Exclamation Or MsgBoxStyle.OKOnly, "Hinweis")
 
-			Case 1
+			Case S1417S04_ERR_ALREADYOPEN
 				intResponse = MsgBox("DLL wurde bereits geöffnet." & Chr(13) & Chr(13) & "Wurde eventuell der Aufruf der Funktion" & Chr(13) & "S1417S04_DeInitDevice vergessen?", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
-			Case 2
+			Case S1417S04_ERR_NOTOPEN
 				intResponse = MsgBox("DLL wurde nicht geöffnet." & Chr(13) & Chr(13) & "Rufen Sie die Funktion" & Chr(13) & "S1417S04_InitDevice auf.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
-			Case 3
+			Case S1417S04_ERR_NOCARD
 				intResponse = MsgBox("Es wurde keine SSI1417-S04 gefunden." & Chr(13) & Chr(13) & "Prüfen Sie bitte die Installation der Karte und des Treibers.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
-			Case 7
+			Case S1417S04_ERR_VXDNOTFOUND
 				intResponse = MsgBox("Der Treiber wurde nicht gefunden." & Chr(13) & Chr(13) & "Prüfen Sie bitte die Installation der Karte und des Treibers.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
-			Case 8
+			Case S1417S04_ERR_INTERNALERROR
 				intResponse = MsgBox("Es wurde unbekannter Fehler entdeckt.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
-			Case 10
+			Case S1417S04_ERR_WRONGVALUE
 				intResponse = MsgBox("Es wurde ein fehlerhafter Wert an die Funktion übergeben.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
-			Case 14
+			Case S1417S04_ERR_NOTCONFIGURED
 				intResponse = MsgBox("Die SSI1417-S04 wurde noch nicht konfiguriert." & Chr(13) & Chr(13) & "Setzen Sie bitte als Erstes die Konfiguration" & Chr(13) & "mit der Funktion S1417S04_SetConf.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
 			Case Else
