@@ -55,36 +55,34 @@ Friend Class Form1
 	''' The callers shown never pass 0.
 	''' </summary>
 	Private Sub ShowError(ByRef ErrorCode As Byte)
-		Dim intResponse As MsgBoxResult
-
 		Select Case ErrorCode
 
 			Case S1417S04_ERR_OK
-				intResponse = MsgBox("Es ist KEIN Fehler aufgetreten", MsgBoxStyle.Exclamation Or MsgBoxStyle.OKOnly, "Hinweis")
+				MsgBox("Es ist KEIN Fehler aufgetreten", MsgBoxStyle.Exclamation Or MsgBoxStyle.OKOnly, "Hinweis")
 
 			Case S1417S04_ERR_ALREADYOPEN
-				intResponse = MsgBox("DLL wurde bereits geöffnet." & Chr(13) & Chr(13) & "Wurde eventuell der Aufruf der Funktion" & Chr(13) & "S1417S04_DeInitDevice vergessen?", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
+				MsgBox("DLL wurde bereits geöffnet." & Chr(13) & Chr(13) & "Wurde eventuell der Aufruf der Funktion" & Chr(13) & "S1417S04_DeInitDevice vergessen?", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
 			Case S1417S04_ERR_NOTOPEN
-				intResponse = MsgBox("DLL wurde nicht geöffnet." & Chr(13) & Chr(13) & "Rufen Sie die Funktion" & Chr(13) & "S1417S04_InitDevice auf.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
+				MsgBox("DLL wurde nicht geöffnet." & Chr(13) & Chr(13) & "Rufen Sie die Funktion" & Chr(13) & "S1417S04_InitDevice auf.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
 			Case S1417S04_ERR_NOCARD
-				intResponse = MsgBox("Es wurde keine SSI1417-S04 gefunden." & Chr(13) & Chr(13) & "Prüfen Sie bitte die Installation der Karte und des Treibers.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
+				MsgBox("Es wurde keine SSI1417-S04 gefunden." & Chr(13) & Chr(13) & "Prüfen Sie bitte die Installation der Karte und des Treibers.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
 			Case S1417S04_ERR_VXDNOTFOUND
-				intResponse = MsgBox("Der Treiber wurde nicht gefunden." & Chr(13) & Chr(13) & "Prüfen Sie bitte die Installation der Karte und des Treibers.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
+				MsgBox("Der Treiber wurde nicht gefunden." & Chr(13) & Chr(13) & "Prüfen Sie bitte die Installation der Karte und des Treibers.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
 			Case S1417S04_ERR_INTERNALERROR
-				intResponse = MsgBox("Es wurde unbekannter Fehler entdeckt.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
+				MsgBox("Es wurde unbekannter Fehler entdeckt.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
 			Case S1417S04_ERR_WRONGVALUE
-				intResponse = MsgBox("Es wurde ein fehlerhafter Wert an die Funktion übergeben.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
+				MsgBox("Es wurde ein fehlerhafter Wert an die Funktion übergeben.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
 			Case S1417S04_ERR_NOTCONFIGURED
-				intResponse = MsgBox("Die SSI1417-S04 wurde noch nicht konfiguriert." & Chr(13) & Chr(13) & "Setzen Sie bitte als Erstes die Konfiguration" & Chr(13) & "mit der Funktion S1417S04_SetConf.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
+				MsgBox("Die SSI1417-S04 wurde noch nicht konfiguriert." & Chr(13) & Chr(13) & "Setzen Sie bitte als Erstes die Konfiguration" & Chr(13) & "mit der Funktion S1417S04_SetConf.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
 			Case Else
-				intResponse = MsgBox("Unbekannter Fehler-Code.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
+				MsgBox("Unbekannter Fehler-Code.", MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Error")
 
 		End Select
 	End Sub
@@ -405,16 +403,14 @@ Friend Class Form1
 	''' than on every step.
 	''' </summary>
 	Private Sub Spinmonoflopssi0_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles Spinmonoflopssi0.Scroll
-		Dim scrollEventType As System.Windows.Forms.ScrollEventType = eventArgs.Type
-		Select Case scrollEventType
+		Select Case eventArgs.Type
 			Case System.Windows.Forms.ScrollEventType.EndScroll
 				Spinmonoflopssi0_Change(eventArgs.NewValue)
 		End Select
 	End Sub
 
 	Private Sub Spinmonoflopssi1_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles Spinmonoflopssi1.Scroll
-		Dim scrollEventType As System.Windows.Forms.ScrollEventType = eventArgs.Type
-		Select Case scrollEventType
+		Select Case eventArgs.Type
 			Case System.Windows.Forms.ScrollEventType.EndScroll
 				Spinmonoflopssi1_Change(eventArgs.NewValue)
 		End Select
