@@ -184,7 +184,7 @@ Friend Class Form1
 
 	Private Sub CommandSetzenSSI0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandSetzenSSI0.Click
 		Dim ErrorCode As Byte
-		Dim Position As UInteger
+		Dim Config As UInteger
 		Dim Value As UInteger
 
 		' Definierte Position auslesen
@@ -199,19 +199,19 @@ Friend Class Form1
 		Value = m_PositionSSI0
 
 		' Konfiguration und Aufloesung der Karte auslesen
-		Position = 0
+		Config = 0
 		' The driver returns the whole configuration word, and the low six bits of each half hold
 		' that channel's resolution.
-		ErrorCode = S1417S04_GetConf(CARDNUMBER, Position)
+		ErrorCode = S1417S04_GetConf(CARDNUMBER, Config)
 		If ErrorCode Then
 			ShowError(ErrorCode)
 		End If
 
 		' Aufloesung von SSI0 festhalten
-		Position = Position And &H3FS
+		Config = Config And &H3FS
 
 		' Definierte Position entsprechend anpassen
-		m_PositionSSI0 = m_PositionSSI0 And (1L << CInt(Position)) - 1
+		m_PositionSSI0 = m_PositionSSI0 And (1L << CInt(Config)) - 1
 
 		' In die Position zurückschreiben
 		ErrorCode = S1417S04_SetSSI0Value(CARDNUMBER, m_PositionSSI0)
@@ -222,7 +222,7 @@ Friend Class Form1
 		End If
 
 		' Aktueller Zaehlerstand auslesen
-		ErrorCode = S1417S04_GetSSI0Value(CARDNUMBER, Position)
+		ErrorCode = S1417S04_GetSSI0Value(CARDNUMBER, Config)
 		If ErrorCode Then
 			ShowError(ErrorCode)
 		End If
@@ -236,7 +236,7 @@ Friend Class Form1
 
 	Private Sub CommandSetzenSSI1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandSetzenSSI1.Click
 		Dim ErrorCode As Byte
-		Dim Position As UInteger
+		Dim Config As UInteger
 		Dim Value As UInteger
 
 		' Definierte Position auslesen
@@ -249,19 +249,19 @@ Friend Class Form1
 		Value = m_PositionSSI1
 
 		' Konfiguration und Aufloesung der Karte auslesen
-		Position = 0
-		ErrorCode = S1417S04_GetConf(CARDNUMBER, Position)
+		Config = 0
+		ErrorCode = S1417S04_GetConf(CARDNUMBER, Config)
 		If ErrorCode Then
 			ShowError(ErrorCode)
 		End If
 
 		' Aufloesung von SSI1 festhalten
-		Position = Position >> 16
+		Config = Config >> 16
 		' After the shift by 16, SSI1 uses the same six-bit mask as SSI0.
-		Position = Position And &H3FS
+		Config = Config And &H3FS
 
 		' Definierte Position entsprechend anpassen
-		m_PositionSSI1 = m_PositionSSI1 And (1L << CInt(Position)) - 1
+		m_PositionSSI1 = m_PositionSSI1 And (1L << CInt(Config)) - 1
 
 		' In die Position zurückschreiben
 		ErrorCode = S1417S04_SetSSI1Value(CARDNUMBER, m_PositionSSI1)
@@ -270,7 +270,7 @@ Friend Class Form1
 		End If
 
 		' Aktueller Zaehlerstand auslesen
-		ErrorCode = S1417S04_GetSSI1Value(CARDNUMBER, Position)
+		ErrorCode = S1417S04_GetSSI1Value(CARDNUMBER, Config)
 		If ErrorCode Then
 			ShowError(ErrorCode)
 		End If
